@@ -583,4 +583,110 @@ Partial Public Class MenuPage
 
     End Sub
 
+    ''' <summary>
+    ''' Annexure_8, the tax payable and how it was settled, with the 7 columns that
+    ''' GridData.ValidateData checks it with, reported on LinkAnnx8 and PB12.
+    ''' </summary>
+    Private Sub lnkAnnexure8_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkAnnexure8.LinkClicked
+        ValidateSheet("Annexure_8", "SELECT * FROM [Annexure_8$]", LinkAnnx8, PB12,
+                      New ArrayList From {"TIN", "AYear", "Number", "Number", "Number", "Number", "Number"},
+                      New ArrayList From {"11", "9", "18", "18", "18", "18", "18"},
+                      New ArrayList From {"Dealer TIN", "Assessment Year", "Tax Payable", "ITC  adjusted", "Net  payable", "Tax deposited/adjusted", "Demand/Refund"},
+                      New ArrayList From {"DealerTin", "AssYear", "Tax_Payable", "ITC_adjusted", "Net_payable", "Tax_deposited_adjusted", "Demand_Refund"})
+    End Sub
+
+    ''' <summary>
+    ''' Branch_Detail, the dealer's branches, with the 4 columns that GridData.ValidateData checks
+    ''' it with, reported on Linkbranchdetail and PB13.
+    ''' </summary>
+    Private Sub lnkBranchDetail_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkBranchDetail.LinkClicked
+        ValidateSheet("Branch_Detail", "SELECT * FROM [Branch_Detail$]", Linkbranchdetail, PB13,
+                      New ArrayList From {"TIN", "AYear", "Char", "Char"},
+                      New ArrayList From {"11", "9", "200", "250"},
+                      New ArrayList From {"Dealer TIN", "Assessment Year", "Branch Name", "Branch Address"},
+                      New ArrayList From {"DealerTin", "AssYear", "BranchName", "BranchAddress"})
+    End Sub
+
+    ''' <summary>
+    ''' The steps of the annexure handlers above for one sheet, with its four parallel column
+    ''' lists; the sheet's marker sits in the column after the last listed one. The result is
+    ''' shown on StatusLink and StatusPicture.
+    ''' </summary>
+    Private Sub ValidateSheet(ByVal Sheet As String, ByVal Query As String, ByVal StatusLink As LinkLabel, ByVal StatusPicture As PictureBox, ByVal DBArrayList As ArrayList, ByVal dataArrayList As ArrayList, ByVal exArrayList As ArrayList, ByVal XMLArrayList As ArrayList)
+        Try
+            fso1 = New Scripting.FileSystemObject
+
+            If UCase(System.IO.Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM52A.XLSX" Then
+                MsgBox("Sorry, Incorrect file selected", MsgBoxStyle.Critical, "File not correct")
+                Exit Sub
+            End If
+
+            Dim Folder As String = System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName)
+            For Each SubFolder As String In {"Form52AErrors", "XML", "ZIP"}
+                If fso1.FolderExists(Folder & "\" & SubFolder) = False Then
+                    fso1.CreateFolder(Folder & "\" & SubFolder)
+                End If
+            Next
+
+            If ChkValidExcelFile(OpenFileDialog1.FileName, Sheet, DBArrayList.Count) = False Then
+                lblerr.ForeColor = Color.Red
+                lblerr.Text = "Invalid Excel File.Please download Latest Excel Files from www.taxportal.example"
+                lblerr.Visible = True
+                Exit Sub
+            End If
+
+            dt.Clear()
+            dt.Dispose()
+            dt = SqlDataFunctions.LoadData(OpenFileDialog1.FileName, Query, Sheet)
+
+            If dt.Rows.Count = 0 Then
+                StatusLink.Text = "No Data Found.."
+                Exit Sub
+            End If
+
+            If CheckValues(dt, DBArrayList, dataArrayList, exArrayList, XMLArrayList, Sheet, Folder) = False Then
+                lblerr.Text = "Error Found.Please refer to error file at " & Folder & "\" & "Form52AErrors"
+                lblerr.ForeColor = Color.Red
+                lblerr.Visible = True
+                StatusLink.Enabled = True
+                StatusLink.Text = "Remove Errors"
+                StatusPicture.Visible = True
+                StatusPicture.Image = StatusPicture.ErrorImage
+            Else
+                lblerr.Text = "XML Files created at" & " " & Folder & "\" & "XML"
+                lblerr.ForeColor = Color.Green
+                lblerr.Visible = True
+                StatusLink.Enabled = False
+                StatusLink.Text = "Success"
+                StatusLink.ForeColor = Color.Green
+                StatusPicture.Visible = True
+            End If
+
+        Catch ex As Exception
+            MsgBox("An Error Occured in the application.Please check the data in your excel sheet.If the problem persist,please contact Commercial Taxes Department", MsgBoxStyle.Critical)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A status link that reads "Remove Errors" opens its sheet in GridData with the rows and cells
+    ''' that failed coloured, so that the user corrects them there and validates again.
+    ''' </summary>
+    Private Sub RemoveErrors_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Linkmain.LinkClicked, LinkAnnx7c.LinkClicked, LinkAnnx8.LinkClicked, Linkbranchdetail.LinkClicked
+        Try
+            Dim Grid As New GridData
+            Grid.Show()
+            If sender Is Linkmain Then
+                Grid.LoadDatagrid(SqlDataFunctions.LoadData(OpenFileDialog1.FileName, "SELECT * FROM [Main_Form$]", "Main_Form"), "Main_Form", RowErrMain, ColErrMain)
+            ElseIf sender Is LinkAnnx7c Then
+                Grid.LoadDatagrid(SqlDataFunctions.LoadData(OpenFileDialog1.FileName, "SELECT * FROM [Annexure_7c$]", "Annexure_7c"), "Annexure_7c", RowErrAnnx7c, ColErrAnnx7c)
+            ElseIf sender Is LinkAnnx8 Then
+                Grid.LoadDatagrid(SqlDataFunctions.LoadData(OpenFileDialog1.FileName, "SELECT * FROM [Annexure_8$]", "Annexure_8"), "Annexure_8", RowErrAnnx8, ColErrAnnx8)
+            Else
+                Grid.LoadDatagrid(SqlDataFunctions.LoadData(OpenFileDialog1.FileName, "SELECT * FROM [Branch_Detail$]", "Branch_Detail"), "Branch_Detail", RowErrBranchDetail, ColErrBranchDetail)
+            End If
+        Catch ex As Exception
+            MsgBox("An Error Occured in the application.Please check the data in your excel sheet.If the problem persist,please contact Commercial Taxes Department", MsgBoxStyle.Critical)
+        End Try
+    End Sub
+
 End Class

@@ -32,6 +32,19 @@ Partial Public Class MenuPage
             GroupBoxFC.Visible = False
         End If
     End Sub
+    ''' <summary>
+    ''' Hands the start's user type, the first command-line argument (D when none is given), to
+    ''' SetUserType, and lists the current user's certificates in the three certificate boxes.
+    ''' </summary>
+    Private Sub MenuPage_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        SetUserType(If(My.Application.CommandLineArgs.Count > 0, My.Application.CommandLineArgs(0), "D"))
+        Dim Items() As ListItem = GetCertificateItems().ToArray()
+        For Each Combo As ComboBox In {CMBNew_DigiSign, CmbPendingDigiSign, ComboBox4}
+            Combo.Items.AddRange(Items)
+            Combo.SelectedIndex = 0
+        Next
+    End Sub
+
     Private Sub btnUpload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpload.Click
         If Len(Trim(txtPwd.Text)) = 0 Then
             MsgBox("Please Enter e-Return Password")
@@ -45,6 +58,10 @@ Partial Public Class MenuPage
 
         If Len(Trim(txtXml.Text)) = 0 Then
             MsgBox("Please Select XML Folder")
+            Exit Sub
+        End If
+
+        If ValidateExcelData(Trim(txtXml.Text)) = False Then
             Exit Sub
         End If
 
@@ -249,5 +266,10 @@ Partial Public Class MenuPage
         Next
 
         lblIsValid.Text = "False"
+    End Sub
+    Private Sub btnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
+        If OpenFolder.ShowDialog() = DialogResult.OK Then
+            txtXml.Text = OpenFolder.SelectedPath
+        End If
     End Sub
 End Class

@@ -266,6 +266,32 @@ Partial Public Class MenuPage
         Return mylist
     End Function
 
+    Private Sub ComboBox4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox4.SelectedIndexChanged
+        btn_registerdc.Enabled = ComboBox4.SelectedIndex > 0
+    End Sub
+
+    ''' <summary>
+    ''' Registers the certificate chosen in ComboBox4 for the TIN and e-Return password typed beside
+    ''' it, shows the certificate's details in GroupBox4 and the service's answer to the user.
+    ''' </summary>
+    Private Sub btn_registerdc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_registerdc.Click
+        Dim MyStore As New CAPICOM.Store
+        MyStore.Open(CAPICOM_STORE_LOCATION.CAPICOM_CURRENT_USER_STORE, "My", CAPICOM_STORE_OPEN_MODE.CAPICOM_STORE_OPEN_READ_ONLY)
+        For Each Cert1 As CAPICOM.Certificate In MyStore.Certificates()
+            If Trim(ComboBox4.SelectedItem.value) = Cert1.SerialNumber & "," & Cert1.Thumbprint.ToString Then
+                lbl_friendlyName.Text = Cert1.GetInfo(CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_SUBJECT_SIMPLE_NAME)
+                lbl_issuer.Text = Cert1.GetInfo(CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_ISSUER_DNS_NAME)
+                lbl_thumbprint.Text = Cert1.Thumbprint.ToString
+                lbl_validfrom.Text = Cert1.ValidFromDate.ToString("dd/MM/yyyy")
+                lbl_validto.Text = Cert1.ValidToDate.ToString("dd/MM/yyyy")
+                Dim RndNo As String = RandomNumber(100000, 999999)
+                Dim HashValue As String = UCase(GetMD5Hash(LCase(GetMD5Hash(txtDCPwd.Text & Trim(txt_tindr.Text))) & RndNo))
+                MsgBox(FileUploadRef.RegDigitalSign(Trim(txt_tindr.Text), HashValue, RndNo, lbl_thumbprint.Text, Cert1.SerialNumber, lbl_friendlyName.Text, lbl_issuer.Text))
+            End If
+        Next
+        MyStore.Close()
+    End Sub
+
     Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
         If CheckBox1.Checked = True Then
             CMBNew_DigiSign.Enabled = True
@@ -300,6 +326,7 @@ Partial Public Class MenuPage
         Dim UPN As String = txtRptNFCID.Text
         StrHashstring = UCase(GetMD5Hash(LCase(GetMD5Hash(txtRptNFCpwd.Text & UPN)) & RndNo))
         receiptNo = txtRptReceiptNo.Text
+        ds = FileUploadRef.FC_AcknowledgementReport_Form52(receiptNo, UPN, StrHashstring, RndNo)
 
         If (ds.Tables.Contains("Data")) Then
             If (ds.Tables(0).Rows.Count > 0) Then
