@@ -170,7 +170,7 @@ Partial Public Class MenuPage
                 txtmsg1.Text = txtmsg1.Text + UploadXMLFiles(xmlDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52AXMLFILE", "Form52AAnnexure8", "Form LIIA Annexure 8", ToolVersion, IsSign, DICertThumbprint, DCertificateName, DICertSrNO)
             End If
 
-            If UCase(File.Name) = "FORM52BRANCHDETAIL.XML" Then
+            If UCase(File.Name) = "FORM52ABRANCHDETAIL.XML" Then
                 Dim xmlstr As String = String.Empty
                 Dim xmlDoc As XmlDocument = New XmlDocument()
                 xmlDoc.Load(File.FullName)
