@@ -21,11 +21,11 @@ Public Class Reports
             Dim Data As DataTable = ds.Tables("Data")
             Dim Table As New iTextSharp.text.pdf.PdfPTable(Data.Columns.Count) With {.WidthPercentage = 100}
             For Each Column As DataColumn In Data.Columns
-                Table.AddCell(New iTextSharp.text.Phrase(Column.ColumnName, iTextSharp.text.FontFactory.GetFont(iTextSharp.text.FontFactory.HELVETICA_BOLD, 10)))
+                Table.AddCell(New iTextSharp.text.Phrase(Column.ColumnName, iTextSharp.text.FontFactory.GetFont(iTextSharp.text.FontFactory.HELVETICA_BOLD, 9)))
             Next
             For Each Row As DataRow In Data.Rows
                 For Each Value As Object In Row.ItemArray
-                    Table.AddCell(New iTextSharp.text.Phrase(Value.ToString(), iTextSharp.text.FontFactory.GetFont(iTextSharp.text.FontFactory.HELVETICA, 10)))
+                    Table.AddCell(New iTextSharp.text.Phrase(Value.ToString(), iTextSharp.text.FontFactory.GetFont(iTextSharp.text.FontFactory.HELVETICA, 9)))
                 Next
             Next
             Doc.Add(Table)

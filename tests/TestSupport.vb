@@ -87,3 +87,37 @@ Friend Class DialogAnswers
         Ticker.Dispose()
     End Sub
 End Class
+
+''' <summary>
+''' A new self-signed certificate, made with openssl, in the current user's "My" store while it
+''' lives.
+''' </summary>
+Friend Class TestCertificate
+    Implements IDisposable
+
+    Public ReadOnly Certificate As Security.Cryptography.X509Certificates.X509Certificate2
+
+    Public Sub New()
+        Dim File As String = Path.GetTempFileName()
+        Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("openssl", "req -x509 -newkey rsa:2048 -nodes -keyout " & File & ".key -outform DER -out " & File & " -days 30 -subj /CN=Dealer" & Guid.NewGuid().ToString("N")) With {.UseShellExecute = False, .RedirectStandardError = True}).WaitForExit()
+        Certificate = New Security.Cryptography.X509Certificates.X509Certificate2(File)
+        Using Store As New Security.Cryptography.X509Certificates.X509Store(Security.Cryptography.X509Certificates.StoreName.My, Security.Cryptography.X509Certificates.StoreLocation.CurrentUser)
+            Store.Open(Security.Cryptography.X509Certificates.OpenFlags.ReadWrite)
+            Store.Add(Certificate)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The index of this certificate in a certificate box of the window.
+    ''' </summary>
+    Public Function IndexIn(ByVal Certificates As ComboBox) As Integer
+        Return Certificates.Items.Cast(Of ListItem)().ToList().FindIndex(Function(Item) Item.Value = Certificate.SerialNumber & "," & Certificate.Thumbprint)
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Using Store As New Security.Cryptography.X509Certificates.X509Store(Security.Cryptography.X509Certificates.StoreName.My, Security.Cryptography.X509Certificates.StoreLocation.CurrentUser)
+            Store.Open(Security.Cryptography.X509Certificates.OpenFlags.ReadWrite)
+            Store.Remove(Certificate)
+        End Using
+    End Sub
+End Class

@@ -82,11 +82,15 @@ Module UploadService
                     Return "Receipt Number does not exist. Please enter the correct Receipt Number."
                 ElseIf Receipt!Tin <> Tin Then
                     Return "The TIN in this file does not match the TIN of the Receipt Number."
-                ElseIf Param("HashValue") = "-" Then
-                    If Param("IsValid") <> "true" Then Return "Invalid e-Return Password. Please enter the correct password."
-                ElseIf Not (Dealer(Tin) IsNot Nothing AndAlso HashMatches(Param("HashValue"), Param("RndNo"), Dealer(Tin)!Password & Tin)) AndAlso
+                Else
+                    ' With IsValid the tool vouches for the uploader: a main form accepted in this
+                    ' session sends "-", a CSC operator no password. A password given must be the
+                    ' dealer's or a facilitation-centre user's.
+                    Dim Vouched As Boolean = Param("IsValid") = "true" AndAlso (Param("HashValue") = "-" OrElse HashMatches(Param("HashValue"), Param("RndNo"), Tin))
+                    If Not Vouched AndAlso Not HashMatches(Param("HashValue"), Param("RndNo"), Dealer(Tin)!Password & Tin) AndAlso
                        Not Rows("FCUser").Any(Function(U) HashMatches(Param("HashValue"), Param("RndNo"), U!UserId & U!Password)) Then
-                    Return "Invalid e-Return Password. Please enter the correct password."
+                        Return "Invalid e-Return Password. Please enter the correct password."
+                    End If
                 End If
                 If Param("IsDigitallySigned") = "true" AndAlso Not Rows("Certificate").Any(Function(C) C!Tin = Tin AndAlso C!ThumbPrint = Param("ThumbPrint")) Then
                     Return "This Digital Signature is not registered for the TIN. Please register it first."
@@ -99,7 +103,7 @@ Module UploadService
                 Next
                 Data.Tables("Upload").Rows.Add(Receipt!ReceiptNo, Param("ColumnName"), Method("xmlDoc", ServiceNs).InnerXml, Param("IsDigitallySigned"), Param("ThumbPrint"), Now.ToString("s"))
                 Data.WriteXml(StateFile)
-                Return If(Method.LocalName = "New_UploadEReturnFile_Form52", Receipt!ReceiptNo, "Success")
+                Return If(Param("ColumnName") = "Form52AMain", Receipt!ReceiptNo, "Success")
             Case "RegDigitalSign"
                 Dim Tin As String = Param("Tin")
                 If Dealer(Tin) Is Nothing Then Return "You are not registered for e-Return Filing. Please register first."
@@ -115,11 +119,11 @@ Module UploadService
                 Dim Receipt As DataRow = Rows("Receipt").FirstOrDefault(Function(R) R!ReceiptNo = Param("ReceiptNo"))
                 If Allowed AndAlso Receipt IsNot Nothing Then
                     Dim Table As DataTable = Report.Tables.Add("Data")
-                    For Each Column As String In {"ReceiptNo", "Tin", "AssessmentYear", "FileName", "DigitallySigned", "UploadedOn"}
+                    For Each Column As String In {"Tin", "AssessmentYear", "FileName", "DigitallySigned", "UploadedOn"}
                         Table.Columns.Add(Column)
                     Next
                     For Each Upload As DataRow In Rows("Upload").Where(Function(U) U!ReceiptNo = Receipt!ReceiptNo)
-                        Table.Rows.Add(Receipt!ReceiptNo, Receipt!Tin, Receipt!AssessmentYear, Upload!FileName, Upload!DigitallySigned, Upload!UploadedOn)
+                        Table.Rows.Add(Receipt!Tin, Receipt!AssessmentYear, Upload!FileName, Upload!DigitallySigned, Upload!UploadedOn)
                     Next
                 End If
                 Return Report
