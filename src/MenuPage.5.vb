@@ -38,6 +38,8 @@ Partial Public Class MenuPage
     ''' </summary>
     Private Sub MenuPage_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetUserType(If(My.Application.CommandLineArgs.Count > 0, My.Application.CommandLineArgs(0), "D"))
+        ' Mono leaves the page that takes a removed selected page's place hidden.
+        TabControl1.SelectedTab.Show()
         Dim Items() As ListItem = GetCertificateItems().ToArray()
         For Each Combo As ComboBox In {CMBNew_DigiSign, CmbPendingDigiSign, ComboBox4}
             Combo.Items.AddRange(Items)

@@ -34,12 +34,12 @@ Friend Module TestSupport
     End Function
 
     ''' <summary>
-    ''' The main window as the start makes it, shown, for the given user type.
+    ''' The main window, shown, as the start makes it with the given user type on the command line.
     ''' </summary>
     Function OpenWindow(ByVal UserType As String) As ReturnForm52A.MenuPage
+        GetType(Microsoft.VisualBasic.ApplicationServices.ConsoleApplicationBase).GetProperty("InternalCommandLine", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(ReturnForm52A.My.MyProject.Application, New ObjectModel.ReadOnlyCollection(Of String)({UserType}))
         Dim Window As New ReturnForm52A.MenuPage
         Window.Show()
-        Window.SetUserType(UserType)
         Return Window
     End Function
 

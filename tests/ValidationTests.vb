@@ -55,6 +55,7 @@ Public Class ValidationTests
         Click(Window.lnkAnnexure8)
         Dim Folder As String = Path.GetDirectoryName(File)
         Assert.Equal("Success", Window.LinkAnnx8.Text)
+        Assert.True(Window.PB12.Visible)
         Assert.Contains("<Net_payable>800</Net_payable>", IO.File.ReadAllText(Path.Combine(Folder, "XML", "Form52AAnnexure8.xml")))
         Assert.True(IO.File.Exists(Path.Combine(Folder, "ZIP", "Form52AAnnexure8.zip")))
     End Sub
