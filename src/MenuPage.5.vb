@@ -47,6 +47,17 @@ Partial Public Class MenuPage
         Next
     End Sub
 
+    ''' <summary>
+    ''' Mono stacks a page's frame group box over the controls added before it, and over a label that
+    ''' grows from no width, hiding them; once the page is shown, and when such a label grows, the
+    ''' page's controls are stacked again in their own order.
+    ''' </summary>
+    Private Sub RestackPage(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged, lblRcpt.SizeChanged, lblmsg.SizeChanged
+        For Each Child As Control In TabControl1.SelectedTab.Controls.Cast(Of Control)().Reverse().ToList()
+            Child.BringToFront()
+        Next
+    End Sub
+
     Private Sub btnUpload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpload.Click
         If Len(Trim(txtPwd.Text)) = 0 Then
             MsgBox("Please Enter e-Return Password")
