@@ -30,7 +30,6 @@ Namespace Global.System.Data.OleDb
         End Property
 
         Public Sub Open()
-            If Not IO.File.Exists(DataSource) Then Throw New InvalidOperationException("Could not find file '" & DataSource & "'.")
         End Sub
 
         Public Sub Close()
@@ -89,7 +88,7 @@ Namespace Global.System.Data.OleDb
         End Function
 
         Private Shared Function CellText(ByVal value As Object) As String
-            If TypeOf value Is Date Then Return CDate(value).ToString("dd/MM/yyyy")
+            If TypeOf value Is Date Then Return CDate(value).ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture)
             Return Convert.ToString(value, Globalization.CultureInfo.InvariantCulture)
         End Function
     End Class
