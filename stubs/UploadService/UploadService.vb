@@ -52,9 +52,13 @@ Module UploadService
                     Writer.WriteElementString("faultstring", ex.Message)
                 End Try
             End Using
-            Context.Response.ContentType = "text/xml; charset=utf-8"
-            Context.Response.OutputStream.Write(Answer.ToArray(), 0, CInt(Answer.Length))
-            Context.Response.Close()
+            Try
+                Context.Response.ContentType = "text/xml; charset=utf-8"
+                Context.Response.OutputStream.Write(Answer.ToArray(), 0, CInt(Answer.Length))
+                Context.Response.Close()
+            Catch ex As Exception When TypeOf ex Is IO.IOException OrElse TypeOf ex Is Net.HttpListenerException
+                ' The caller hung up before the answer.
+            End Try
         Loop
     End Sub
 
