@@ -31,6 +31,7 @@ Module DefaultMod
             Request.GetResponse().Close()
             Return True
         Catch ex As Net.WebException When ex.Response IsNot Nothing
+            ex.Response.Close()
             Return True
         Catch ex As Exception
             Return False
