@@ -44,6 +44,15 @@ Friend Module TestSupport
     End Function
 
     ''' <summary>
+    ''' Closes every window that a test left open.
+    ''' </summary>
+    Sub CloseWindows()
+        For Each Open As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            Open.Close()
+        Next
+    End Sub
+
+    ''' <summary>
     ''' Raises a link's LinkClicked or a button's Click, as a click of the user does.
     ''' </summary>
     Sub Click(ByVal Target As Control)
@@ -95,14 +104,14 @@ End Class
 Friend Class TestCertificate
     Implements IDisposable
 
-    Public ReadOnly Certificate As Security.Cryptography.X509Certificates.X509Certificate2
+    Public ReadOnly Certificate As X509Certificate2
 
     Public Sub New()
         Dim File As String = Path.GetTempFileName()
         Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("openssl", "req -x509 -newkey rsa:2048 -nodes -keyout " & File & ".key -outform DER -out " & File & " -days 30 -subj /CN=Dealer" & Guid.NewGuid().ToString("N")) With {.UseShellExecute = False, .RedirectStandardError = True}).WaitForExit()
-        Certificate = New Security.Cryptography.X509Certificates.X509Certificate2(File)
-        Using Store As New Security.Cryptography.X509Certificates.X509Store(Security.Cryptography.X509Certificates.StoreName.My, Security.Cryptography.X509Certificates.StoreLocation.CurrentUser)
-            Store.Open(Security.Cryptography.X509Certificates.OpenFlags.ReadWrite)
+        Certificate = New X509Certificate2(File)
+        Using Store As New X509Store(StoreName.My, StoreLocation.CurrentUser)
+            Store.Open(OpenFlags.ReadWrite)
             Store.Add(Certificate)
         End Using
     End Sub
@@ -115,8 +124,8 @@ Friend Class TestCertificate
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Using Store As New Security.Cryptography.X509Certificates.X509Store(Security.Cryptography.X509Certificates.StoreName.My, Security.Cryptography.X509Certificates.StoreLocation.CurrentUser)
-            Store.Open(Security.Cryptography.X509Certificates.OpenFlags.ReadWrite)
+        Using Store As New X509Store(StoreName.My, StoreLocation.CurrentUser)
+            Store.Open(OpenFlags.ReadWrite)
             Store.Remove(Certificate)
         End Using
     End Sub

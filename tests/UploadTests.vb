@@ -10,9 +10,7 @@ Public Class UploadTests
     Private Const Password As String = "dealer52"
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each Open As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            Open.Close()
-        Next
+        CloseWindows()
     End Sub
 
     ''' <summary>
@@ -163,7 +161,7 @@ Public Class UploadTests
             Dim Registered = RegisterCertificate(Certificate, Password)
             Assert.Equal({"Digital Signature registered successfully."}, Registered.Item2)
             Assert.Equal(Certificate.Certificate.Thumbprint, Registered.Item1.GroupBox4.Controls("lbl_thumbprint").Text)
-            Assert.Equal(Certificate.Certificate.GetNameInfo(Security.Cryptography.X509Certificates.X509NameType.SimpleName, False), Registered.Item1.GroupBox4.Controls("lbl_friendlyName").Text)
+            Assert.Equal(Certificate.Certificate.GetNameInfo(X509NameType.SimpleName, False), Registered.Item1.GroupBox4.Controls("lbl_friendlyName").Text)
             Assert.Equal({"This Digital Signature is already registered for the TIN."}, RegisterCertificate(Certificate, Password).Item2)
         End Using
     End Sub

@@ -10,9 +10,7 @@ Public Class ValidationTests
     Private ReadOnly Window As MenuPage = OpenWindow("D")
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each Open As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            Open.Close()
-        Next
+        CloseWindows()
     End Sub
 
     ''' <summary>
