@@ -39,7 +39,7 @@ Partial Public Class MenuPage
     ''' </summary>
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
 
-        OpenFileDialog1.InitialDirectory = Application.ExecutablePath
+        OpenFileDialog1.InitialDirectory = Application.StartupPath
         ' The first filter entry matches only a workbook with this exact file name, and a new
         ' OpenFileDialog opens on the first entry. "All files" lets the user pick a workbook under
         ' another name.
@@ -47,13 +47,11 @@ Partial Public Class MenuPage
 
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
 
-            ' TextBox1 changes only on OK, so cancelling keeps the previously shown path.
+            ' TextBox1 and DIRName change only on OK, so cancelling keeps the previously shown
+            ' path and its folder.
             TextBox1.Text = OpenFileDialog1.FileName
+            Global.ReturnForm52A.Validate.DIRName = Path.GetDirectoryName(OpenFileDialog1.FileName)
         End If
-        ' This runs whether or not the dialog was confirmed. After a cancel, DIRName takes the
-        ' folder of whatever FileName the dialog still holds, so it can differ from the path shown
-        ' in TextBox1.
-        Global.ReturnForm52A.Validate.DIRName = Path.GetDirectoryName(OpenFileDialog1.FileName)
     End Sub
 
 End Class

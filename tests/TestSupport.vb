@@ -68,7 +68,7 @@ End Module
 ''' <summary>
 ''' While it lives, answers the dialogs that a handler opens as its user would: a message box with
 ''' the given answer, keeping its text in Messages; a file or folder dialog with what was set in
-''' it beforehand.
+''' it beforehand, or with its Cancel button when the answer is Cancel.
 ''' </summary>
 Friend Class DialogAnswers
     Implements IDisposable
@@ -85,7 +85,7 @@ Friend Class DialogAnswers
                         Dialog.DialogResult = Answer
                     ElseIf Dialog.GetType().Name = "DialogForm" AndAlso Dialog.Visible Then
                         Dim Buttons As IEnumerable(Of Button) = Dialog.Controls.Cast(Of Control)().SelectMany(Function(C) {C}.Concat(C.Controls.Cast(Of Control)())).OfType(Of Button)()
-                        Buttons.First(Function(B) B.Text.Replace("&", "") = "Open" OrElse B.Text = "OK").PerformClick()
+                        Buttons.First(Function(B) If(Answer = DialogResult.Cancel, B.Text = "Cancel", B.Text.Replace("&", "") = "Open" OrElse B.Text = "OK")).PerformClick()
                     End If
                 Next
             End Sub

@@ -29,6 +29,13 @@ Public Class ValidationTests
         SelectWorkbook(Window, File)
         Assert.Equal(File, Window.TextBox1.Text)
         Assert.Equal(Path.GetDirectoryName(File), Validate.DIRName)
+
+        Window.OpenFileDialog1.FileName = Path.Combine(Path.GetTempPath(), "ReturnForm52A.xlsx")
+        Using New DialogAnswers(DialogResult.Cancel)
+            Click(Window.LinkLabel1)
+        End Using
+        Assert.Equal(File, Window.TextBox1.Text)
+        Assert.Equal(Path.GetDirectoryName(File), Validate.DIRName)
     End Sub
 
     <Fact>
