@@ -359,7 +359,7 @@ Module Validate
                     ErrorMessage = ErrorMessage & FuncCharChk(Trim(Str1), ColumnLength(X), ColumnName(X))
                 End If
                 If (ColumnType(X) = "Number") Then
-                    ErrorMessage = ErrorMessage & FuncNumericChkWithMaxLen(Str1, ColumnLength(X - 1), ColumnName(X))
+                    ErrorMessage = ErrorMessage & FuncNumericChkWithMaxLen(Str1, ColumnLength(X), ColumnName(X))
                 End If
                 If ColumnType(X) = "Date" Then
                     Dim Values() = Split(Str1, "/")

@@ -112,6 +112,15 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Public Sub AMainFormAmountIsMeasuredAgainstItsOwnLength()
+        Dim Fields As New ArrayList From {"TIN", "AYear", "Number"}
+        Dim Lengths As New ArrayList From {"11", "9", "18"}
+        Dim Names As New ArrayList From {"Dealer TIN", "Assessment Year", "Amount"}
+        Dim Tags As New ArrayList From {"tin", "assessment_year", "amount"}
+        Assert.True(Validate.ChkMainForm(Table({"Dealer TIN", "09123456789"}, {"Assessment Year", "2009-2010"}, {"Amount", "1234567890"}), Fields, Lengths, Names, Tags, "Main_Form", OutputFolder()))
+    End Sub
+
+    <Fact>
     Public Sub TheGridCheckPadsDatesAndMarksEachFailingCell()
         Dim Folder As String = OutputFolder()
         Validate.RowErrAnnx7a.Clear()
