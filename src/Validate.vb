@@ -493,17 +493,16 @@ Module Validate
                     Dim Length As Int32 = 0
                     ErrorMessage = String.Empty
                     If X = 0 Then
-                        ' TinGlobal is read at Y = 0 and padded once YearGlobal is read at Y = 1.
-                        ' ColumnType therefore needs at least two entries for the padding to
-                        ' happen.
+                        ' TinGlobal is read and padded at Y = 0, before its own cell is checked
+                        ' against it, and YearGlobal is read at Y = 1.
                         Select Case Y
                             Case 0
                                 TinGlobal = Trim(IIf(IsDBNull(DTab.Rows(X).Item(Y)), "", DTab.Rows(X).Item(Y)))
-                            Case 1
-                                YearGlobal = Trim(IIf(IsDBNull(DTab.Rows(X).Item(Y)), "", DTab.Rows(X).Item(Y)))
                                 If Mid(TinGlobal, 1, 1) <> "0" And (Len(TinGlobal) = 10) Then
                                     TinGlobal = "0" & TinGlobal
                                 End If
+                            Case 1
+                                YearGlobal = Trim(IIf(IsDBNull(DTab.Rows(X).Item(Y)), "", DTab.Rows(X).Item(Y)))
                         End Select
                     End If
                     Str1 = Trim(IIf(IsDBNull(DTab.Rows(X).Item(Y)), "", DTab.Rows(X).Item(Y)))

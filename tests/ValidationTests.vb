@@ -83,7 +83,7 @@ Public Class ValidationTests
     Public Sub AFailedSheetIsCorrectedInTheGridIntoItsXmlAndZip()
         Validate.RowErrBranchDetail.Clear()
         Validate.ColErrBranchDetail.Clear()
-        Dim File As String = WriteWorkbook(New Dictionary(Of String, String()()) From {{"Branch_Detail", Sheet(4, {"09123456789", "2009-2010", "Branch One", "Station Road"}, {"09123456789", "2009-2010", "Branch #2", "Mall Road"})}})
+        Dim File As String = WriteWorkbook(New Dictionary(Of String, String()()) From {{"Branch_Detail", Sheet(4, {"9123456789", "2009-2010", "Branch One", "Near <Clock> Tower"}, {"09123456789", "2009-2010", "Branch #2", "Mall Road"})}})
         SelectWorkbook(Window, File)
         Click(Window.lnkBranchDetail)
         Assert.Equal("Remove Errors", Window.Linkbranchdetail.Text)
