@@ -229,7 +229,7 @@ Module Validate
                     ' failing values too. It is deleted below if any error was found. Columns with
                     ' an empty ColumnName are validated but produce no element.
                     If Not ColumnName(Y) = String.Empty Then
-                        XMLFile.WriteLine("<" & ColumnXmlTag(Y) & ">" & Str1 & "</" & ColumnXmlTag(Y) & ">")
+                        XMLFile.WriteLine("<" & ColumnXmlTag(Y) & ">" & System.Security.SecurityElement.Escape(Str1) & "</" & ColumnXmlTag(Y) & ">")
                     End If
                     If Not String.IsNullOrEmpty(ErrorMessage) Then
                         If FirstFail = False Then
@@ -377,7 +377,7 @@ Module Validate
                 ' Unlike the grid checkers, an element is emitted here when ColumnLength is
                 ' non-zero, not when ColumnName is non-empty.
                 If Not CInt(ColumnLength(X)) = 0 Then
-                    XMLFile.WriteLine("<" & ColumnXmlTag(X) & ">" & Str1 & "</" & ColumnXmlTag(X) & ">")
+                    XMLFile.WriteLine("<" & ColumnXmlTag(X) & ">" & System.Security.SecurityElement.Escape(Str1) & "</" & ColumnXmlTag(X) & ">")
                 End If
                 If Not String.IsNullOrEmpty(ErrorMessage) Then
                     If FirstFail = False Then
@@ -542,7 +542,7 @@ Module Validate
                         ErrorMessage = ErrorMessage & FuncCommCode(Str1, ColumnLength(Y), ColumnName(Y))
                     End If
                     If Not ColumnName(Y) = String.Empty Then
-                        XMLFile.WriteLine("<" & ColumnXmlTag(Y) & ">" & Str1 & "</" & ColumnXmlTag(Y) & ">")
+                        XMLFile.WriteLine("<" & ColumnXmlTag(Y) & ">" & System.Security.SecurityElement.Escape(Str1) & "</" & ColumnXmlTag(Y) & ">")
                     End If
                     If Not String.IsNullOrEmpty(ErrorMessage) Then
                         If FirstFail = False Then

@@ -99,9 +99,27 @@ Public Class ValidationTests
         Dim Folder As String = Path.GetDirectoryName(File)
         Assert.Equal(Color.Green, Grid.lblErr.ForeColor)
         Assert.Contains("<BranchName>Branch Two</BranchName>", IO.File.ReadAllText(Path.Combine(Folder, "XML", "Form52ABranchDetail.xml")))
+        Assert.Equal("Near <Clock> Tower", WrittenValue(Path.Combine(Folder, "XML", "Form52ABranchDetail.xml"), "BranchAddress"))
         Assert.True(IO.File.Exists(Path.Combine(Folder, "ZIP", "Form52ABranchDetail.zip")))
         Assert.False(IO.File.Exists(Path.Combine(Folder, "Form52AErrors", "Form52ABranch_Detail.txt")))
     End Sub
+
+    <Fact>
+    Public Sub ATextWithAngleBracketsIsWrittenAsWellFormedXml()
+        Dim File As String = WriteWorkbook(New Dictionary(Of String, String()()) From {{"Branch_Detail", Sheet(4, {"09123456789", "2009-2010", "Branch One", "Near <Clock> Tower"})}})
+        SelectWorkbook(Window, File)
+        Click(Window.lnkBranchDetail)
+        Assert.Equal("Near <Clock> Tower", WrittenValue(Path.Combine(Path.GetDirectoryName(File), "XML", "Form52ABranchDetail.xml"), "BranchAddress"))
+    End Sub
+
+    ''' <summary>
+    ''' The text of the first element of that name in an XML file that the program wrote.
+    ''' </summary>
+    Private Shared Function WrittenValue(ByVal File As String, ByVal Tag As String) As String
+        Dim Written As New Xml.XmlDocument
+        Written.Load(File)
+        Return Written.GetElementsByTagName(Tag)(0).InnerText
+    End Function
 
     <Fact>
     Public Sub AWorkbookUnderAnotherNameIsRefusedBeforeAnyFolderIsMade()
