@@ -717,7 +717,7 @@ Module Validate
                     If CInt(Mid(Fieldvalue, 4, 2)) < 1 Or CInt(Mid(Fieldvalue, 4, 2)) > 12 Then
                         FuncError = FuncError & " Invalid " & FieldName & ". Month must be between 1 and 12." & vbCrLf
                     End If
-                    If (CInt(Mid(Fieldvalue, 1, 2))) < 1 Then
+                    If (CInt(Mid(Fieldvalue, 7, 4))) < 1 Then
                         FuncError = FuncError & " Invalid " & FieldName & ". Year is Wrong." & vbCrLf
                     End If
                     ' IsDate also rejects impossible days such as 31/02/2010, which pass the 1-31
