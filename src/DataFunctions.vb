@@ -10,9 +10,12 @@ Public Class DataFunctions
         Dim da As New System.Data.OleDb.OleDbDataAdapter
         Dim ds As New DataSet
         ocn.Open()
-        da.SelectCommand = New System.Data.OleDb.OleDbCommand(sql, ocn)
-        da.Fill(ds, sheet)
-        ocn.Close()
+        Try
+            da.SelectCommand = New System.Data.OleDb.OleDbCommand(sql, ocn)
+            da.Fill(ds, sheet)
+        Finally
+            ocn.Close()
+        End Try
         Return ds.Tables(sheet)
     End Function
 

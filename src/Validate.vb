@@ -1022,10 +1022,13 @@ Module Validate
             sql = "SELECT top 1 * FROM [Branch_Detail$]"
         End If
         ocn.Open()
-        ocm = New OleDbCommand(sql, ocn)
-        da.SelectCommand = ocm
-        da.Fill(ds, "Data")
-        ocn.Close()
+        Try
+            ocm = New OleDbCommand(sql, ocn)
+            da.SelectCommand = ocm
+            da.Fill(ds, "Data")
+        Finally
+            ocn.Close()
+        End Try
         ' A sheet with no rows has no Rows(0), so this lookup raises an error rather than
         ' returning False. A DBNull cell counts as not matching.
         If IIf(IsDBNull(ds.Tables("Data").Rows(0).Item(ColumnIndex)), "", ds.Tables("Data").Rows(0).Item(ColumnIndex)) = "NICSO" Then
