@@ -134,6 +134,7 @@ Partial Public Class MenuPage
                 LinkAnnx5.Text = "Success"
                 LinkAnnx5.ForeColor = Color.Green
                 PB7.Visible = True
+                PB7.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB7.Image"), System.Drawing.Image)
             End If
 
         Catch ex As Exception
@@ -246,6 +247,7 @@ Partial Public Class MenuPage
                 LinkAnnx6.Text = "Success"
                 LinkAnnx6.ForeColor = Color.Green
                 PB8.Visible = True
+                PB8.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB8.Image"), System.Drawing.Image)
             End If
 
         Catch ex As Exception
@@ -368,6 +370,7 @@ Partial Public Class MenuPage
                 LinkAnnx7a.Text = "Success"
                 LinkAnnx7a.ForeColor = Color.Green
                 PB9.Visible = True
+                PB9.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB9.Image"), System.Drawing.Image)
             End If
 
         Catch ex As Exception
@@ -474,6 +477,7 @@ Partial Public Class MenuPage
                 LinkAnnx7b.Text = "Success"
                 LinkAnnx7b.ForeColor = Color.Green
                 PB10.Visible = True
+                PB10.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB10.Image"), System.Drawing.Image)
             End If
 
         Catch ex As Exception
@@ -575,6 +579,7 @@ Partial Public Class MenuPage
                 LinkAnnx7c.Text = "Success"
                 LinkAnnx7c.ForeColor = Color.Green
                 PB11.Visible = True
+                PB11.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB11.Image"), System.Drawing.Image)
             End If
 
         Catch ex As Exception
@@ -660,6 +665,7 @@ Partial Public Class MenuPage
                 StatusLink.Text = "Success"
                 StatusLink.ForeColor = Color.Green
                 StatusPicture.Visible = True
+                StatusPicture.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject(StatusPicture.Name & ".Image"), System.Drawing.Image)
             End If
 
         Catch ex As Exception
