@@ -117,7 +117,7 @@ Partial Public Class MenuPage
                 Linkmain.Text = "Success"
                 Linkmain.ForeColor = Color.Green
                 PB21.Visible = True
-                PB21.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB21.Image"), System.Drawing.Image)
+                PB21.Image = NormalImage(PB21)
 
             End If
 
@@ -227,7 +227,7 @@ Partial Public Class MenuPage
                 LinkAnnx1.Text = "Success"
                 LinkAnnx1.ForeColor = Color.Green
                 PB2.Visible = True
-                PB2.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB2.Image"), System.Drawing.Image)
+                PB2.Image = NormalImage(PB2)
 
             End If
 
@@ -339,7 +339,7 @@ Partial Public Class MenuPage
                 LinkAnnx2.Text = "Success"
                 LinkAnnx2.ForeColor = Color.Green
                 PB4.Visible = True
-                PB4.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB4.Image"), System.Drawing.Image)
+                PB4.Image = NormalImage(PB4)
 
             End If
 
@@ -444,7 +444,7 @@ Partial Public Class MenuPage
                 LinkAnnx3.Text = "Success"
                 LinkAnnx3.ForeColor = Color.Green
                 PB5.Visible = True
-                PB5.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB5.Image"), System.Drawing.Image)
+                PB5.Image = NormalImage(PB5)
 
             End If
 
@@ -552,7 +552,7 @@ Partial Public Class MenuPage
                 LinkAnnx4.Text = "Success"
                 LinkAnnx4.ForeColor = Color.Green
                 PB6.Visible = True
-                PB6.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB6.Image"), System.Drawing.Image)
+                PB6.Image = NormalImage(PB6)
 
             End If
 

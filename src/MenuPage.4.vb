@@ -134,7 +134,7 @@ Partial Public Class MenuPage
                 LinkAnnx5.Text = "Success"
                 LinkAnnx5.ForeColor = Color.Green
                 PB7.Visible = True
-                PB7.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB7.Image"), System.Drawing.Image)
+                PB7.Image = NormalImage(PB7)
             End If
 
         Catch ex As Exception
@@ -247,7 +247,7 @@ Partial Public Class MenuPage
                 LinkAnnx6.Text = "Success"
                 LinkAnnx6.ForeColor = Color.Green
                 PB8.Visible = True
-                PB8.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB8.Image"), System.Drawing.Image)
+                PB8.Image = NormalImage(PB8)
             End If
 
         Catch ex As Exception
@@ -370,7 +370,7 @@ Partial Public Class MenuPage
                 LinkAnnx7a.Text = "Success"
                 LinkAnnx7a.ForeColor = Color.Green
                 PB9.Visible = True
-                PB9.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB9.Image"), System.Drawing.Image)
+                PB9.Image = NormalImage(PB9)
             End If
 
         Catch ex As Exception
@@ -477,7 +477,7 @@ Partial Public Class MenuPage
                 LinkAnnx7b.Text = "Success"
                 LinkAnnx7b.ForeColor = Color.Green
                 PB10.Visible = True
-                PB10.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB10.Image"), System.Drawing.Image)
+                PB10.Image = NormalImage(PB10)
             End If
 
         Catch ex As Exception
@@ -579,7 +579,7 @@ Partial Public Class MenuPage
                 LinkAnnx7c.Text = "Success"
                 LinkAnnx7c.ForeColor = Color.Green
                 PB11.Visible = True
-                PB11.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB11.Image"), System.Drawing.Image)
+                PB11.Image = NormalImage(PB11)
             End If
 
         Catch ex As Exception
@@ -665,13 +665,21 @@ Partial Public Class MenuPage
                 StatusLink.Text = "Success"
                 StatusLink.ForeColor = Color.Green
                 StatusPicture.Visible = True
-                StatusPicture.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject(StatusPicture.Name & ".Image"), System.Drawing.Image)
+                StatusPicture.Image = NormalImage(StatusPicture)
             End If
 
         Catch ex As Exception
             MsgBox("An Error Occured in the application.Please check the data in your excel sheet.If the problem persist,please contact Commercial Taxes Department", MsgBoxStyle.Critical)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' The image that the form's designer gives a status picture, which a failed run replaced with
+    ''' its ErrorImage.
+    ''' </summary>
+    Private Function NormalImage(ByVal StatusPicture As PictureBox) As System.Drawing.Image
+        Return CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject(StatusPicture.Name & ".Image"), System.Drawing.Image)
+    End Function
 
     ''' <summary>
     ''' A status link that reads "Remove Errors" opens its sheet in GridData with the rows and cells
