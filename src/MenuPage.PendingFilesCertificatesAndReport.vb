@@ -338,19 +338,19 @@ Partial Public Class MenuPage
         End If
     End Sub
 
-    Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FCRC_RBMonth.CheckedChanged
+    Private Sub FCRC_RBMonth_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FCRC_RBMonth.CheckedChanged
         FC_ComboMonth.SelectedIndex = 0
         FC_ComboMonth.Enabled = True
         FC_ComboQuarter.Enabled = False
     End Sub
 
-    Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FCRC_RBQuarter.CheckedChanged
+    Private Sub FCRC_RBQuarter_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FCRC_RBQuarter.CheckedChanged
         FC_ComboQuarter.SelectedIndex = 0
         FC_ComboMonth.Enabled = False
         FC_ComboQuarter.Enabled = True
     End Sub
 
-    Private Sub RadioButton3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FCRC_RBYear.CheckedChanged
+    Private Sub FCRC_RBYear_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FCRC_RBYear.CheckedChanged
         FC_ComboMonth.SelectedIndex = 0
         FC_ComboQuarter.SelectedIndex = 0
         FC_ComboMonth.Enabled = False
