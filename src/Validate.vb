@@ -76,7 +76,7 @@ Module Validate
     ''' and returns False.
     ''' </summary>
     Public Function CheckValues(ByVal DTab As DataTable, ByVal ColumnType As ArrayList, ByVal ColumnLength As ArrayList, ByVal ColumnName As ArrayList, ByVal ColumnXmlTag As ArrayList, ByVal XMLRootTag As String, ByVal DirectoryName As String) As Boolean
-        Dim EXUPTIN As Boolean = False
+        Dim ErrorFound As Boolean = False
         Dim FirstFail As Boolean
         If DTab.Rows.Count > 0 Then
             Select Case XMLRootTag
@@ -237,7 +237,7 @@ Module Validate
                             FirstFail = True
                         End If
                         ErrorFile.WriteLine("   " & ErrorMessage)
-                        EXUPTIN = True
+                        ErrorFound = True
                         ' The Row and Col lists are appended in pairs, so the same index in both
                         ' gives the row and column of one failing cell. They are never cleared in
                         ' this module, so they keep growing across calls.
@@ -294,7 +294,7 @@ Module Validate
             ErrorFile = Nothing
             ' Any single failing cell discards the whole sheet's XML. Kill raises an error if the
             ' file to delete is missing, so both files must have been created above.
-            If EXUPTIN = True Then
+            If ErrorFound = True Then
                 Kill(XmlFilePath)
                 CheckValues = False
             Else
@@ -315,7 +315,7 @@ Module Validate
     ''' Record element. ColumnType must have at least as many entries as the table has rows.
     ''' </summary>
     Public Function ChkMainForm(ByVal DTab As DataTable, ByVal ColumnType As ArrayList, ByVal ColumnLength As ArrayList, ByVal ColumnName As ArrayList, ByVal ColumnXmlTag As ArrayList, ByVal XMLRootTag As String, ByVal DirectoryName As String) As Boolean
-        Dim EXUPTIN As Boolean = False
+        Dim ErrorFound As Boolean = False
         Dim FirstFail As Boolean
         If DTab.Rows.Count > 0 Then
             ' FirstFail is set once for the whole sheet, so only one line-number heading appears,
@@ -385,7 +385,7 @@ Module Validate
                         FirstFail = True
                     End If
                     ErrorFile.WriteLine("   " & ErrorMessage)
-                    EXUPTIN = True
+                    ErrorFound = True
                     Select Case XMLRootTag
                         Case "Main_Form"
                             RowErrMain.Add(X)
@@ -402,7 +402,7 @@ Module Validate
             ErrorFile.Close()
             XMLFile = Nothing
             ErrorFile = Nothing
-            If EXUPTIN = True Then
+            If ErrorFound = True Then
                 Kill(XmlFilePath)
                 ChkMainForm = False
             Else
@@ -418,7 +418,7 @@ Module Validate
     ''' Number and CommCode types. Other column types are written to XML without checks.
     ''' </summary>
     Public Function CheckGridValues(ByVal DTab As DataTable, ByVal ColumnType As ArrayList, ByVal ColumnLength As ArrayList, ByVal ColumnName As ArrayList, ByVal ColumnXmlTag As ArrayList, ByVal XMLRootTag As String, ByVal DirectoryName As String) As Boolean
-        Dim EXUPTIN As Boolean = False
+        Dim ErrorFound As Boolean = False
         Dim FirstFail As Boolean
         If DTab.Rows.Count > 0 Then
             Select Case XMLRootTag
@@ -550,7 +550,7 @@ Module Validate
                             FirstFail = True
                         End If
                         ErrorFile.WriteLine("   " & ErrorMessage)
-                        EXUPTIN = True
+                        ErrorFound = True
                         Select Case XMLRootTag
                             Case "Main_Form"
                                 RowErrMain.Add(X)
@@ -599,7 +599,7 @@ Module Validate
             ErrorFile.Close()
             XMLFile = Nothing
             ErrorFile = Nothing
-            If EXUPTIN = True Then
+            If ErrorFound = True Then
                 Kill(XmlFilePath)
                 CheckGridValues = False
             Else
