@@ -130,10 +130,10 @@ Partial Public Class MenuPage
         Dim info As String
         lblRcptMsg.Text = ""
         Dim Value As String = String.Empty
-        Dim format As String
-        Dim passw As String
+        Dim RndNo As String
+        Dim HashValue As String
 
-        format = CStr(RandomNumber(100000, 999999))
+        RndNo = CStr(RandomNumber(100000, 999999))
         Dim rd As DirectoryInfo = New DirectoryInfo(Trim(txtXml.Text))
         Dim aryFi() As FileInfo = rd.GetFiles("*.xml")
         Dim fi As FileInfo
@@ -144,29 +144,29 @@ Partial Public Class MenuPage
                 CurrentDoc.Load(fi.FullName)
                 Dim rootMainS As XmlElement = CurrentDoc.DocumentElement
                 Dim elemListMainS As XmlNodeList = rootMainS.GetElementsByTagName("Record")
-                Dim X As String = elemListMainS(0).ChildNodes(0).InnerText.Trim
-                passw = UCase(GetMD5Hash(LCase(GetMD5Hash(txtPwd.Text + X)) + format))
+                Dim DealerTin As String = elemListMainS(0).ChildNodes(0).InnerText.Trim
+                HashValue = UCase(GetMD5Hash(LCase(GetMD5Hash(txtPwd.Text + DealerTin)) + RndNo))
 
-                If FileUploadRef.IsRegistered(X) = False Then
+                If FileUploadRef.IsRegistered(DealerTin) = False Then
                     lblRcptMsg.Text = "You are a New User.Please visit http://comtaxup.nic.in and register in e-Return Filing." & vbCrLf
                     Exit Sub
                 End If
 
-                Dim PANGIR As String = FileUploadRef.IsExistingReturnForm52(elemListMainS(0).ChildNodes(0).InnerText.Trim, elemListMainS(0).ChildNodes(1).InnerText.Trim, "Form52A")
-                Dim ArrList As Array = PANGIR.Split("~")
+                Dim ExistingReturn As String = FileUploadRef.IsExistingReturnForm52(elemListMainS(0).ChildNodes(0).InnerText.Trim, elemListMainS(0).ChildNodes(1).InnerText.Trim, "Form52A")
+                Dim ArrList As Array = ExistingReturn.Split("~")
 
                 If Trim(ArrList.GetValue(1)) = "False" Then
-                    Value = FileUploadRef.New_UploadEReturnFile_Form52(CurrentDoc, format, passw, ToolVersion, Trim(txtPan.Text), "LOADFORM52AXMLFILE", "Form52AMain", IsSigned, ThumbPrint, strSubjectName, strSerialNumber)
+                    Value = FileUploadRef.New_UploadEReturnFile_Form52(CurrentDoc, RndNo, HashValue, ToolVersion, Trim(txtPan.Text), "LOADFORM52AXMLFILE", "Form52AMain", IsSigned, ThumbPrint, strSubjectName, strSerialNumber)
                 ElseIf Trim(ArrList.GetValue(1)) = "True" Then
                     If (MsgBox("Receipt Number " + Trim(ArrList.GetValue(0)) + " already exist for this period." & vbCrLf & vbCrLf + "Click YES to Upload return on Existing Receipt Number " & vbCrLf + "Click No to Upload Return on New Receipt Number", MsgBoxStyle.YesNo, "Previous Receipt Found.")) = MsgBoxResult.Yes Then
                         lblRcpt.Text = Trim(ArrList.GetValue(0))
-                        Value = FileUploadRef.New_UploadRemXmlFile_Form52(CurrentDoc, Trim(lblRcpt.Text), "LOADFORM52AXMLFILE", "Form52AMain", ToolVersion, passw, format, IsValid, IsSigned, ThumbPrint, strSubjectName, strSerialNumber)
+                        Value = FileUploadRef.New_UploadRemXmlFile_Form52(CurrentDoc, Trim(lblRcpt.Text), "LOADFORM52AXMLFILE", "Form52AMain", ToolVersion, HashValue, RndNo, IsValid, IsSigned, ThumbPrint, strSubjectName, strSerialNumber)
                     Else
-                        Value = FileUploadRef.New_UploadEReturnFile_Form52(CurrentDoc, format, passw, ToolVersion, Trim(txtPan.Text), "LOADFORM52AXMLFILE", "Form52AMain", IsSigned, ThumbPrint, strSubjectName, strSerialNumber)
+                        Value = FileUploadRef.New_UploadEReturnFile_Form52(CurrentDoc, RndNo, HashValue, ToolVersion, Trim(txtPan.Text), "LOADFORM52AXMLFILE", "Form52AMain", IsSigned, ThumbPrint, strSubjectName, strSerialNumber)
                     End If
                     lblRcptMsg.Text = lblRcptMsg.Text + ">> Form-52A Main Form : " + Value + vbCrLf
                 Else
-                    Value = FileUploadRef.New_UploadEReturnFile_Form52(CurrentDoc, format, passw, ToolVersion, Trim(txtPan.Text), "LOADFORM52AXMLFILE", "Form52AMain", IsSigned, ThumbPrint, strSubjectName, strSerialNumber)
+                    Value = FileUploadRef.New_UploadEReturnFile_Form52(CurrentDoc, RndNo, HashValue, ToolVersion, Trim(txtPan.Text), "LOADFORM52AXMLFILE", "Form52AMain", IsSigned, ThumbPrint, strSubjectName, strSerialNumber)
                 End If
 
                 If Value.Length < 15 Then
