@@ -13,12 +13,10 @@ Partial Public Class MenuPage
     Inherits System.Windows.Forms.Form
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        Dim DCertificateName, DISSUEDBY As String
+        Dim DCertificateName As String
         DCertificateName = String.Empty
-        DISSUEDBY = String.Empty
         Dim IsValid As Boolean = False
         Dim IsSign As Boolean
-        Dim StrResult As String = String.Empty
         lblIsValid.Text = "False"
         If Len(Trim(txtXMLFold.Text)) = 0 Then
             MsgBox("Please Select XML Folder")
@@ -30,37 +28,18 @@ Partial Public Class MenuPage
             IsSign = True
             If CmbPendingDigiSign.SelectedIndex <> 0 Then
 
-                Dim MyCert As CAPICOM.Certificate
                 Dim MyStore As CAPICOM.Store
 
-                Dim mylist As Object = New List(Of ListItem)()
-                Dim ObjX509 As Object
-
-                MyCert = New CAPICOM.Certificate
                 MyStore = New CAPICOM.Store
-                ObjX509 = New List(Of ListItem)()
-                mylist.Add(New ListItem(0, "Select"))
                 MyStore.Open(CAPICOM_STORE_LOCATION.CAPICOM_CURRENT_USER_STORE, "My", CAPICOM_STORE_OPEN_MODE.CAPICOM_STORE_OPEN_READ_ONLY)
 
                 For Each Cert1 As CAPICOM.Certificate In MyStore.Certificates()
-                    MyCert = Cert1
-
                     Dim PubInfo As String = Cert1.GetInfo(CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_SUBJECT_SIMPLE_NAME)
 
-                    If ((Trim(CmbPendingDigiSign.SelectedItem.text)) = (Trim(PubInfo)) And (Trim(CmbPendingDigiSign.SelectedItem.value)) = (Cert1.SerialNumber & "," & Cert1.Thumbprint.ToString)) Then
+                    If Trim(CmbPendingDigiSign.SelectedItem.text) = Trim(PubInfo) And Trim(CmbPendingDigiSign.SelectedItem.value) = Cert1.SerialNumber & "," & Cert1.Thumbprint Then
 
-                        Dim DICertStartDate As Date
-                        Dim DICertEndDate As Date
-                        Dim DKEY_ALGORITHM As String
-
-                        DICertStartDate = Cert1.ValidFromDate.ToString
-                        DICertEndDate = Cert1.ValidToDate.ToString
-
-                        DICertThumbprint = Cert1.Thumbprint.ToString
+                        DICertThumbprint = Cert1.Thumbprint
                         DICertSrNO = Cert1.SerialNumber
-                        DISSUEDBY = Cert1.GetInfo(CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_ISSUER_DNS_NAME)
-
-                        DKEY_ALGORITHM = Cert1.PublicKey.Algorithm.FriendlyName
                         DCertificateName = Cert1.GetInfo(CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_SUBJECT_SIMPLE_NAME)
 
                     End If
@@ -77,8 +56,7 @@ Partial Public Class MenuPage
 
 
         txtmsg1.Text = ""
-        Dim result = FileUploadRef.IsUpdatedTool("LOADFORM52AXMLFILE", ToolVersion)
-        If (result = False) Then
+        If FileUploadRef.IsUpdatedTool("LOADFORM52AXMLFILE", ToolVersion) = False Then
             If MsgBox("New Version of Tool is available.This version of Tool may not be supported for Existing Returns." + vbCrLf + "Click YES to continue with this version and NO to abort.", MsgBoxStyle.YesNo) = MsgBoxResult.No Then
                 txtmsg1.Text = "File Upload has been Aborted."
                 Exit Sub
@@ -90,10 +68,7 @@ Partial Public Class MenuPage
         Dim directorys As DirectoryInfo = New DirectoryInfo(Trim(txtXMLFold.Text))
 
         Dim files() As FileInfo = directorys.GetFiles("*.xml")
-        Dim TPReceiptNo As String = String.Empty
 
-
-        TPReceiptNo = txtURcpt.Text
         If GroupBoxCSC.Visible = True Then
             IsValid = True
             lblIsValid.Text = "True"
@@ -110,68 +85,57 @@ Partial Public Class MenuPage
 
         For Each File As FileInfo In files
             If UCase(File.Name) = "FORM52AANNEXURE1.XML" Then
-                Dim xmlstr As String = String.Empty
                 Dim xmlDoc As XmlDocument = New XmlDocument()
                 xmlDoc.Load(File.FullName)
                 txtmsg1.Text = txtmsg1.Text + UploadXMLFiles(xmlDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52AXMLFILE", "Form52AAnnexure1", "Form LIIA Annexure 1", ToolVersion, IsSign, DICertThumbprint, DCertificateName, DICertSrNO)
             End If
             If UCase(File.Name) = "FORM52AANNEXURE2.XML" Then
-                Dim xmlstr As String = String.Empty
                 Dim xmlDoc As XmlDocument = New XmlDocument()
                 xmlDoc.Load(File.FullName)
                 txtmsg1.Text = txtmsg1.Text + UploadXMLFiles(xmlDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52AXMLFILE", "Form52AAnnexure2", "Form LIIA Annexure 2", ToolVersion, IsSign, DICertThumbprint, DCertificateName, DICertSrNO)
             End If
             If UCase(File.Name) = "FORM52AANNEXURE3.XML" Then
-                Dim xmlstr As String = String.Empty
                 Dim xmlDoc As XmlDocument = New XmlDocument()
                 xmlDoc.Load(File.FullName)
                 txtmsg1.Text = txtmsg1.Text + UploadXMLFiles(xmlDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52AXMLFILE", "Form52AAnnexure3", "Form LIIA Annexure 3", ToolVersion, IsSign, DICertThumbprint, DCertificateName, DICertSrNO)
             End If
             If UCase(File.Name) = "FORM52AANNEXURE4.XML" Then
-                Dim xmlstr As String = String.Empty
                 Dim xmlDoc As XmlDocument = New XmlDocument()
                 xmlDoc.Load(File.FullName)
                 txtmsg1.Text = txtmsg1.Text + UploadXMLFiles(xmlDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52AXMLFILE", "Form52AAnnexure4", "Form LIIA Annexure 4", ToolVersion, IsSign, DICertThumbprint, DCertificateName, DICertSrNO)
             End If
             If UCase(File.Name) = "FORM52AANNEXURE5.XML" Then
-                Dim xmlstr As String = String.Empty
                 Dim xmlDoc As XmlDocument = New XmlDocument()
                 xmlDoc.Load(File.FullName)
                 txtmsg1.Text = txtmsg1.Text + UploadXMLFiles(xmlDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52AXMLFILE", "Form52AAnnexure5", "Form LIIA Annexure 5", ToolVersion, IsSign, DICertThumbprint, DCertificateName, DICertSrNO)
             End If
             If UCase(File.Name) = "FORM52AANNEXURE6.XML" Then
-                Dim xmlstr As String = String.Empty
                 Dim xmlDoc As XmlDocument = New XmlDocument()
                 xmlDoc.Load(File.FullName)
                 txtmsg1.Text = txtmsg1.Text + UploadXMLFiles(xmlDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52AXMLFILE", "Form52AAnnexure6", "Form LIIA Annexure 6", ToolVersion, IsSign, DICertThumbprint, DCertificateName, DICertSrNO)
             End If
             If UCase(File.Name) = "FORM52AANNEXURE7A.XML" Then
-                Dim xmlstr As String = String.Empty
                 Dim xmlDoc As XmlDocument = New XmlDocument()
                 xmlDoc.Load(File.FullName)
                 txtmsg1.Text = txtmsg1.Text + UploadXMLFiles(xmlDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52AXMLFILE", "Form52AAnnexure7a", "Form LIIA Annexure 7a", ToolVersion, IsSign, DICertThumbprint, DCertificateName, DICertSrNO)
             End If
             If UCase(File.Name) = "FORM52AANNEXURE7B.XML" Then
-                Dim xmlstr As String = String.Empty
                 Dim xmlDoc As XmlDocument = New XmlDocument()
                 xmlDoc.Load(File.FullName)
                 txtmsg1.Text = txtmsg1.Text + UploadXMLFiles(xmlDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52AXMLFILE", "Form52AAnnexure7b", "Form LIIA Annexure 7b", ToolVersion, IsSign, DICertThumbprint, DCertificateName, DICertSrNO)
             End If
             If UCase(File.Name) = "FORM52AANNEXURE7C.XML" Then
-                Dim xmlstr As String = String.Empty
                 Dim xmlDoc As XmlDocument = New XmlDocument()
                 xmlDoc.Load(File.FullName)
                 txtmsg1.Text = txtmsg1.Text + UploadXMLFiles(xmlDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52AXMLFILE", "Form52AAnnexure7c", "Form LIIA Annexure 7c", ToolVersion, IsSign, DICertThumbprint, DCertificateName, DICertSrNO)
             End If
             If UCase(File.Name) = "FORM52AANNEXURE8.XML" Then
-                Dim xmlstr As String = String.Empty
                 Dim xmlDoc As XmlDocument = New XmlDocument()
                 xmlDoc.Load(File.FullName)
                 txtmsg1.Text = txtmsg1.Text + UploadXMLFiles(xmlDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52AXMLFILE", "Form52AAnnexure8", "Form LIIA Annexure 8", ToolVersion, IsSign, DICertThumbprint, DCertificateName, DICertSrNO)
             End If
 
             If UCase(File.Name) = "FORM52ABRANCHDETAIL.XML" Then
-                Dim xmlstr As String = String.Empty
                 Dim xmlDoc As XmlDocument = New XmlDocument()
                 xmlDoc.Load(File.FullName)
                 txtmsg1.Text = txtmsg1.Text + UploadXMLFiles(xmlDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52AXMLFILE", "Form52ABranchDetail", "Form LIIA Branch Detail", ToolVersion, IsSign, DICertThumbprint, DCertificateName, DICertSrNO)
@@ -185,7 +149,7 @@ Partial Public Class MenuPage
 
     Public Function UploadXMLFiles(ByVal XMLDOC As XmlDocument, ByVal RcptNo As String, ByVal DealerPWD As String, ByVal TableName As String, ByVal ColumnName As String, ByVal SheetName As String, ByVal ToolVersion As String, ByVal IsDigitallySigned As Boolean, ByVal ThumbPrint As String, ByVal CN As String, ByVal SerialNo As String) As String
         Dim StrResult As String = String.Empty
-        Dim IssuerDetail As String = String.Empty
+        Dim DealerTin As String = String.Empty
         Dim hashVal As String = ""
 
         Try
@@ -199,8 +163,8 @@ Partial Public Class MenuPage
 
 
             If (IsValid = False) Or lblIsValid.Text = "False" Then
-                IssuerDetail = nodes.Item(0).ChildNodes(0).InnerText.Trim()
-                hashVal = UCase(GetMD5Hash(LCase(GetMD5Hash(IIf(String.IsNullOrEmpty(DealerPWD), "", DealerPWD) & IssuerDetail)) + RndNo))
+                DealerTin = nodes.Item(0).ChildNodes(0).InnerText.Trim()
+                hashVal = UCase(GetMD5Hash(LCase(GetMD5Hash(IIf(String.IsNullOrEmpty(DealerPWD), "", DealerPWD) & DealerTin)) + RndNo))
 
                 If GroupBoxFC.Visible = True Then
                     hashVal = UCase(GetMD5Hash(LCase(GetMD5Hash(txtFCUP_UserId.Text + txtFCUP_Pwd.Text)) + RndNo))
@@ -214,7 +178,7 @@ Partial Public Class MenuPage
                 lblIsValid.Text = "True"
             End If
         Catch ex As Exception
-            StrResult = ex.Message.ToString
+            StrResult = ex.Message
         End Try
         Return StrResult
     End Function
@@ -226,38 +190,20 @@ Partial Public Class MenuPage
             txtXMLFold.Text = FolderBrowserDialog1.SelectedPath
         End If
     End Sub
-    Function ValidateTIN(ByVal TIN As String) As Boolean
-
-        Dim objTinValidateUP As TinValidateUP.ValidTinUP
-        objTinValidateUP = New TinValidateUP.ValidTinUP()
-        If objTinValidateUP.ValidTin(TIN) Then
-            Return True
-        Else
-            Return False
-        End If
-    End Function
     Function GetCertificateItems() As List(Of ListItem)
-        Dim ObjX509 As Object
-        Dim mylist As Object = New List(Of ListItem)()
+        Dim mylist As New List(Of ListItem)()
 
-        Dim MyCert As CAPICOM.Certificate
         Dim MyStore As CAPICOM.Store
 
-        MyCert = New CAPICOM.Certificate
         MyStore = New CAPICOM.Store
-        ObjX509 = New List(Of ListItem)()
         mylist.Add(New ListItem(0, "Select"))
         MyStore.Open(CAPICOM_STORE_LOCATION.CAPICOM_CURRENT_USER_STORE, "My", CAPICOM_STORE_OPEN_MODE.CAPICOM_STORE_OPEN_READ_ONLY)
 
         For Each Cert1 As CAPICOM.Certificate In MyStore.Certificates()
             Dim value, text, Serial As String
-            value = String.Empty
-            text = String.Empty
-            Serial = String.Empty
 
-            MyCert = Cert1
             text = Cert1.GetInfo(CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_SUBJECT_SIMPLE_NAME)
-            value = Cert1.Thumbprint.ToString
+            value = Cert1.Thumbprint
             Serial = Cert1.SerialNumber
             mylist.Add(New ListItem(Serial & "," & value, text))
 
@@ -278,10 +224,10 @@ Partial Public Class MenuPage
         Dim MyStore As New CAPICOM.Store
         MyStore.Open(CAPICOM_STORE_LOCATION.CAPICOM_CURRENT_USER_STORE, "My", CAPICOM_STORE_OPEN_MODE.CAPICOM_STORE_OPEN_READ_ONLY)
         For Each Cert1 As CAPICOM.Certificate In MyStore.Certificates()
-            If Trim(ComboBox4.SelectedItem.value) = Cert1.SerialNumber & "," & Cert1.Thumbprint.ToString Then
+            If Trim(ComboBox4.SelectedItem.value) = Cert1.SerialNumber & "," & Cert1.Thumbprint Then
                 lbl_friendlyName.Text = Cert1.GetInfo(CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_SUBJECT_SIMPLE_NAME)
                 lbl_issuer.Text = Cert1.GetInfo(CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_ISSUER_DNS_NAME)
-                lbl_thumbprint.Text = Cert1.Thumbprint.ToString
+                lbl_thumbprint.Text = Cert1.Thumbprint
                 lbl_validfrom.Text = Cert1.ValidFromDate.ToString("dd/MM/yyyy")
                 lbl_validto.Text = Cert1.ValidToDate.ToString("dd/MM/yyyy")
                 Dim RndNo As String = RandomNumber(100000, 999999)

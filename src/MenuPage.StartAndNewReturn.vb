@@ -79,8 +79,7 @@ Partial Public Class MenuPage
         End If
 
         Dim IsSigned As Boolean
-        Dim d1, d2 As Date
-        Dim strSerialNumber, strThumbprint, ThumbPrint, AlgorithmOID As String
+        Dim strSerialNumber, ThumbPrint As String
         Dim s As String = String.Empty
         Dim strSubjectName As String = String.Empty
 
@@ -89,25 +88,15 @@ Partial Public Class MenuPage
 
             If CMBNew_DigiSign.SelectedIndex <> 0 Then
 
-                Dim ListSer As Object = New List(Of ListItem)()
-                Dim ObjCert As New Certificate
                 Dim Store As New Store
-                Dim ListItems As Object = New List(Of ListItem)()
-
-                ListSer.Add(New ListItem(0, "Select"))
 
                 Store.Open(CAPICOM_STORE_LOCATION.CAPICOM_CURRENT_USER_STORE, "My", CAPICOM_STORE_OPEN_MODE.CAPICOM_STORE_OPEN_READ_ONLY)
 
                 For Each oCert As Certificate In Store.Certificates
-                    ObjCert = oCert
                     s = oCert.GetInfo(CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_SUBJECT_SIMPLE_NAME)
-                    If Trim(CMBNew_DigiSign.SelectedItem.text) = Trim(s) And Trim(CMBNew_DigiSign.SelectedItem.value) = oCert.SerialNumber + "," + oCert.Thumbprint.ToString Then
-                        d1 = oCert.ValidFromDate.ToString
-                        d2 = oCert.ValidToDate.ToString
-                        ThumbPrint = oCert.Thumbprint.ToString
+                    If Trim(CMBNew_DigiSign.SelectedItem.text) = Trim(s) And Trim(CMBNew_DigiSign.SelectedItem.value) = oCert.SerialNumber + "," + oCert.Thumbprint Then
+                        ThumbPrint = oCert.Thumbprint
                         strSerialNumber = oCert.SerialNumber
-                        strThumbprint = oCert.GetInfo(CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_ISSUER_DNS_NAME)
-                        AlgorithmOID = oCert.PublicKey.Algorithm.FriendlyName
                         strSubjectName = oCert.GetInfo(CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_SUBJECT_SIMPLE_NAME)
                     End If
                 Next
@@ -127,7 +116,6 @@ Partial Public Class MenuPage
             End If
         End If
 
-        Dim info As String
         lblRcptMsg.Text = ""
         Dim Value As String = String.Empty
         Dim RndNo As String
@@ -186,7 +174,6 @@ Partial Public Class MenuPage
 
         For Each fi In aryFi
             If UCase(fi.Name) = "FORM52AANNEXURE1.XML" Then
-                Dim ENCRPrin As String = String.Empty
                 Dim CurrentDoc As New System.Xml.XmlDocument
                 CurrentDoc.Load(fi.FullName)
 
@@ -195,7 +182,6 @@ Partial Public Class MenuPage
             End If
 
             If UCase(fi.Name) = "FORM52AANNEXURE2.XML" Then
-                Dim ENCRPrin As String = String.Empty
                 Dim CurrentDoc As New System.Xml.XmlDocument
                 CurrentDoc.Load(fi.FullName)
 
@@ -204,7 +190,6 @@ Partial Public Class MenuPage
             End If
 
             If UCase(fi.Name) = "FORM52AANNEXURE3.XML" Then
-                Dim ENCRPrin As String = String.Empty
                 Dim CurrentDoc As New System.Xml.XmlDocument
                 CurrentDoc.Load(fi.FullName)
 
@@ -213,7 +198,6 @@ Partial Public Class MenuPage
             End If
 
             If UCase(fi.Name) = "FORM52AANNEXURE4.XML" Then
-                Dim ENCRPrin As String = String.Empty
                 Dim CurrentDoc As New System.Xml.XmlDocument
                 CurrentDoc.Load(fi.FullName)
 
@@ -222,7 +206,6 @@ Partial Public Class MenuPage
             End If
 
             If UCase(fi.Name) = "FORM52AANNEXURE5.XML" Then
-                Dim ENCRPrin As String = String.Empty
                 Dim CurrentDoc As New System.Xml.XmlDocument
                 CurrentDoc.Load(fi.FullName)
 
@@ -231,7 +214,6 @@ Partial Public Class MenuPage
             End If
 
             If UCase(fi.Name) = "FORM52AANNEXURE6.XML" Then
-                Dim ENCRPrin As String = String.Empty
                 Dim CurrentDoc As New System.Xml.XmlDocument
                 CurrentDoc.Load(fi.FullName)
 
@@ -240,28 +222,24 @@ Partial Public Class MenuPage
             End If
 
             If UCase(fi.Name) = "FORM52AANNEXURE7A.XML" Then
-                Dim ENCRPrin As String = String.Empty
                 Dim CurrentDoc As New System.Xml.XmlDocument
                 CurrentDoc.Load(fi.FullName)
                 lblRcptMsg.Text = lblRcptMsg.Text + UploadXMLFiles(CurrentDoc, Trim(lblRcpt.Text), Trim(txtPwd.Text), "LOADFORM52AXMLFILE", "Form52AAnnexure7a", "Form LIIA Annexure 7", ToolVersion, IsSigned, ThumbPrint, strSubjectName, strSerialNumber)
             End If
 
             If UCase(fi.Name) = "FORM52AANNEXURE7B.XML" Then
-                Dim ENCRPrin As String = String.Empty
                 Dim CurrentDoc As New System.Xml.XmlDocument
                 CurrentDoc.Load(fi.FullName)
                 lblRcptMsg.Text = lblRcptMsg.Text + UploadXMLFiles(CurrentDoc, Trim(lblRcpt.Text), Trim(txtPwd.Text), "LOADFORM52AXMLFILE", "Form52AAnnexure7b", "Form LIIA Annexure 7b", ToolVersion, IsSigned, ThumbPrint, strSubjectName, strSerialNumber)
             End If
 
             If UCase(fi.Name) = "FORM52AANNEXURE7C.XML" Then
-                Dim ENCRPrin As String = String.Empty
                 Dim CurrentDoc As New System.Xml.XmlDocument
                 CurrentDoc.Load(fi.FullName)
                 lblRcptMsg.Text = lblRcptMsg.Text + UploadXMLFiles(CurrentDoc, Trim(lblRcpt.Text), Trim(txtPwd.Text), "LOADFORM52AXMLFILE", "Form52AAnnexure7c", "Form LIIA Annexure 7c", ToolVersion, IsSigned, ThumbPrint, strSubjectName, strSerialNumber)
             End If
 
             If UCase(fi.Name) = "FORM52AANNEXURE8.XML" Then
-                Dim ENCRPrin As String = String.Empty
                 Dim CurrentDoc As New System.Xml.XmlDocument
                 CurrentDoc.Load(fi.FullName)
 
@@ -270,7 +248,6 @@ Partial Public Class MenuPage
             End If
 
             If UCase(fi.Name) = "FORM52ABRANCHDETAIL.XML" Then
-                Dim ENCRPrin As String = String.Empty
                 Dim CurrentDoc As New System.Xml.XmlDocument
                 CurrentDoc.Load(fi.FullName)
 

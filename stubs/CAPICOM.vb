@@ -56,9 +56,6 @@ Namespace Global.CAPICOM
     Public Class Certificate
         Private ReadOnly Cert As X509Certificate2
 
-        Public Sub New()
-        End Sub
-
         Friend Sub New(ByVal Cert As X509Certificate2)
             Me.Cert = Cert
         End Sub
@@ -95,18 +92,6 @@ Namespace Global.CAPICOM
                 Return Cert.NotAfter
             End Get
         End Property
-
-        Public Function PublicKey() As PublicKey
-            Return New PublicKey(Cert.PublicKey.Oid)
-        End Function
-    End Class
-
-    Public Class PublicKey
-        Public ReadOnly Property Algorithm As Oid
-
-        Friend Sub New(ByVal Algorithm As Oid)
-            Me.Algorithm = Algorithm
-        End Sub
     End Class
 
 End Namespace
