@@ -148,7 +148,6 @@ Module Validate
                 XMLFile.WriteLine("<" & "Record" & ">")
                 For Y = 0 To ColumnType.Count - 1
                     Dim Str1 As String = String.Empty
-                    Dim Length As Int32 = 0
                     ErrorMessage = String.Empty
                     ' TinGlobal and YearGlobal are taken from columns 0 and 1 of the first row
                     ' only. The "Dealer TIN" check in FuncTin, FuncYear and FuncSTin then compare
@@ -337,7 +336,6 @@ Module Validate
             End If
             For X = 0 To DTab.Rows.Count - 1
                 Dim Str1 As String = String.Empty
-                Dim Length As Int32 = 0
                 ErrorMessage = String.Empty
                 Str1 = Trim(IIf(IsDBNull(DTab.Rows(X).Item(1)), "", DTab.Rows(X).Item(1)))
                 If ColumnType(X) = "TIN" Or ColumnType(X) = "STin" Then
@@ -490,7 +488,6 @@ Module Validate
                 XMLFile.WriteLine("<" & "Record" & ">")
                 For Y = 0 To ColumnType.Count - 1
                     Dim Str1 As String = String.Empty
-                    Dim Length As Int32 = 0
                     ErrorMessage = String.Empty
                     If X = 0 Then
                         ' TinGlobal is read and padded at Y = 0, before its own cell is checked
@@ -986,7 +983,6 @@ Module Validate
     ''' compared below. IMEX=1 makes the provider read mixed-type columns as text.
     ''' </summary>
     Public Function ChkValidExcelFile(ByVal file As String, ByVal Sheet As String, ByVal ColumnIndex As Integer) As Boolean
-        Dim connectionString As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & file & ";Extended Properties=""Excel 12.0 Xml;MaxScanRows=0;HDR=YES;IMEX=1;"";Persist Security Info=False"
         Dim ocn As OleDbConnection = New OleDbConnection
         Dim ocm As OleDbCommand = New OleDbCommand
         Dim da As OleDbDataAdapter = New OleDbDataAdapter
