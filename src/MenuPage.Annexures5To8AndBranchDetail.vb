@@ -25,7 +25,7 @@ Partial Public Class MenuPage
             ' UCase makes the name check case-insensitive, so only a workbook named
             ' ReturnForm52A.xlsx, in any casing, gets past this point. The folder part of the path
             ' is not checked.
-            If UCase(System.IO.Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM52A.XLSX" And UCase(System.IO.Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM52A.XLSX" Then
+            If UCase(System.IO.Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM52A.XLSX" Then
                 MsgBox("Sorry, Incorrect file selected", MsgBoxStyle.Critical, "File not correct")
                 Exit Sub
             End If
@@ -160,7 +160,7 @@ Partial Public Class MenuPage
 
             fso1 = New Scripting.FileSystemObject
 
-            If UCase(System.IO.Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM52A.XLSX" And UCase(System.IO.Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM52A.XLSX" Then
+            If UCase(System.IO.Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM52A.XLSX" Then
                 MsgBox("Sorry, Incorrect file selected", MsgBoxStyle.Critical, "File not correct")
                 Exit Sub
             End If
@@ -270,7 +270,7 @@ Partial Public Class MenuPage
 
             fso1 = New Scripting.FileSystemObject
 
-            If UCase(System.IO.Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM52A.XLSX" And UCase(System.IO.Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM52A.XLSX" Then
+            If UCase(System.IO.Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM52A.XLSX" Then
                 MsgBox("Sorry, Incorrect file selected", MsgBoxStyle.Critical, "File not correct")
                 Exit Sub
             End If
@@ -392,7 +392,7 @@ Partial Public Class MenuPage
 
             fso1 = New Scripting.FileSystemObject
 
-            If UCase(System.IO.Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM52A.XLSX" And UCase(System.IO.Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM52A.XLSX" Then
+            If UCase(System.IO.Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM52A.XLSX" Then
                 MsgBox("Sorry, Incorrect file selected", MsgBoxStyle.Critical, "File not correct")
                 Exit Sub
             End If
@@ -501,7 +501,7 @@ Partial Public Class MenuPage
 
             fso1 = New Scripting.FileSystemObject
 
-            If UCase(System.IO.Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM52A.XLSX" And UCase(System.IO.Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM52A.XLSX" Then
+            If UCase(System.IO.Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM52A.XLSX" Then
                 MsgBox("Sorry, Incorrect file selected", MsgBoxStyle.Critical, "File not correct")
                 Exit Sub
             End If

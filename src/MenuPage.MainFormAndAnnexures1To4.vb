@@ -22,7 +22,7 @@ Partial Public Class MenuPage
             ' Only the file name is compared, and UCase makes it case-insensitive, so any folder
             ' is accepted as long as the workbook is named ReturnForm52A.xlsx. This runs before
             ' any folder is created, so a wrong file leaves nothing behind on disk.
-            If UCase(Path.GetFileName((OpenFileDialog1.FileName))) <> "RETURNFORM52A.XLSX" And UCase(Path.GetFileName((OpenFileDialog1.FileName))) <> "RETURNFORM52A.XLSX" Then
+            If UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM52A.XLSX" Then
                 MsgBox("Sorry, Incorrect file selected", MsgBoxStyle.Critical, "File not correct")
                 Exit Sub
             End If
@@ -58,8 +58,8 @@ Partial Public Class MenuPage
 
             ' "[Main_Form$]" is Excel-as-database syntax for the whole worksheet with that name.
             ' The sheet name passed to LoadData matches it.
-            SQL = ("SELECT * FROM [Main_Form$]")
-            dt = SqlDataFunctions.LoadData((OpenFileDialog1.FileName), (SQL), "Main_Form")
+            SQL = "SELECT * FROM [Main_Form$]"
+            dt = SqlDataFunctions.LoadData(OpenFileDialog1.FileName, SQL, "Main_Form")
 
             ' These four lists are parallel: the entry at the same index in each one describes a
             ' single field. For example, index 0 is type "TIN", length "11", label "Dealer TIN"
@@ -137,7 +137,7 @@ Partial Public Class MenuPage
             Dim lst_ColName, lst_Characters, lst_ErrorDescription, lst_ColName_Text As ArrayList
             fso1 = New Scripting.FileSystemObjectClass
 
-            If UCase(Path.GetFileName((OpenFileDialog1.FileName))) <> "RETURNFORM52A.XLSX" And UCase(Path.GetFileName((OpenFileDialog1.FileName))) <> "RETURNFORM52A.XLSX" Then
+            If UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM52A.XLSX" Then
                 MsgBox("Sorry, Incorrect file selected", MsgBoxStyle.Critical, "File not correct")
                 Exit Sub
             End If
@@ -167,8 +167,8 @@ Partial Public Class MenuPage
             dt.Clear()
             dt.Dispose()
 
-            SQL = ("SELECT * FROM [Annexure_1$]")
-            dt = SqlDataFunctions.LoadData((OpenFileDialog1.FileName), (SQL), "Annexure_1")
+            SQL = "SELECT * FROM [Annexure_1$]"
+            dt = SqlDataFunctions.LoadData(OpenFileDialog1.FileName, SQL, "Annexure_1")
 
             lst_ColName_Text = New ArrayList
             lst_ColName = New ArrayList
@@ -245,7 +245,7 @@ Partial Public Class MenuPage
             Dim lst_ColName, lst_Characters, lst_ErrorDescription, lst_ColName_Text As ArrayList
             fso1 = New Scripting.FileSystemObjectClass
 
-            If UCase(Path.GetFileName((OpenFileDialog1.FileName))) <> "RETURNFORM52A.XLSX" And UCase(Path.GetFileName((OpenFileDialog1.FileName))) <> "RETURNFORM52A.XLSX" Then
+            If UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM52A.XLSX" Then
                 MsgBox("Sorry, Incorrect file selected", MsgBoxStyle.Critical, "File not correct")
                 Exit Sub
             End If
@@ -271,8 +271,8 @@ Partial Public Class MenuPage
             dt.Clear()
             dt.Dispose()
 
-            SQL = ("SELECT * FROM [Annexure_2$]")
-            dt = SqlDataFunctions.LoadData((OpenFileDialog1.FileName), (SQL), "Annexure_2")
+            SQL = "SELECT * FROM [Annexure_2$]"
+            dt = SqlDataFunctions.LoadData(OpenFileDialog1.FileName, SQL, "Annexure_2")
 
             lst_ColName_Text = New ArrayList
             lst_ColName = New ArrayList
@@ -357,7 +357,7 @@ Partial Public Class MenuPage
             Dim lst_ColName, lst_Characters, lst_ErrorDescription, lst_ColName_Text As ArrayList
             fso1 = New Scripting.FileSystemObjectClass
 
-            If UCase(Path.GetFileName((OpenFileDialog1.FileName))) <> "RETURNFORM52A.XLSX" And UCase(Path.GetFileName((OpenFileDialog1.FileName))) <> "RETURNFORM52A.XLSX" Then
+            If UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM52A.XLSX" Then
                 MsgBox("Sorry, Incorrect file selected", MsgBoxStyle.Critical, "File not correct")
                 Exit Sub
             End If
@@ -383,8 +383,8 @@ Partial Public Class MenuPage
             dt.Clear()
             dt.Dispose()
 
-            SQL = ("SELECT * FROM [Annexure_3$]")
-            dt = SqlDataFunctions.LoadData((OpenFileDialog1.FileName), (SQL), "Annexure_3")
+            SQL = "SELECT * FROM [Annexure_3$]"
+            dt = SqlDataFunctions.LoadData(OpenFileDialog1.FileName, SQL, "Annexure_3")
 
             lst_ColName_Text = New ArrayList
             lst_ColName = New ArrayList
@@ -462,7 +462,7 @@ Partial Public Class MenuPage
             Dim lst_ColName, lst_Characters, lst_ErrorDescription, lst_ColName_Text As ArrayList
             fso1 = New Scripting.FileSystemObjectClass
 
-            If UCase(Path.GetFileName((OpenFileDialog1.FileName))) <> "RETURNFORM52A.XLSX" And UCase(Path.GetFileName((OpenFileDialog1.FileName))) <> "RETURNFORM52A.XLSX" Then
+            If UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM52A.XLSX" Then
                 MsgBox("Sorry, Incorrect file selected", MsgBoxStyle.Critical, "File not correct")
                 Exit Sub
             End If
@@ -488,8 +488,8 @@ Partial Public Class MenuPage
             dt.Clear()
             dt.Dispose()
 
-            SQL = ("SELECT * FROM [Annexure_4$]")
-            dt = SqlDataFunctions.LoadData((OpenFileDialog1.FileName), (SQL), "Annexure_4")
+            SQL = "SELECT * FROM [Annexure_4$]"
+            dt = SqlDataFunctions.LoadData(OpenFileDialog1.FileName, SQL, "Annexure_4")
             lst_ColName_Text = New ArrayList
             lst_ColName = New ArrayList
             lst_Characters = New ArrayList
