@@ -1,6 +1,5 @@
 Imports System.Xml
 Imports System.Web.Services
-Imports TinValidateUP.DataValidation
 
 Partial Public Class MenuPage
     Inherits System.Windows.Forms.Form

@@ -1,7 +1,6 @@
 Option Strict On
 Option Explicit On
 Imports System.Data.OleDb
-Imports ReturnForm52A.FD_General
 Imports System.Data.SqlClient
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class MenuPage
