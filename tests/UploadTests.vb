@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 5 to 9 against the running upload service stand-in, through the window's own handlers:
+''' Uploads against the running upload service stand-in, through the window's own handlers:
 ''' uploading a new return, pending files on a receipt, signing, registering a certificate and the
 ''' acknowledgement report.
 ''' </summary>

@@ -1,6 +1,6 @@
 
 ''' <summary>
-''' Jobs 2 to 4: choosing the workbook, validating its sheets into XML and ZIP or an error report,
+''' Choosing the workbook, validating its sheets into XML and ZIP or an error report,
 ''' and correcting a failed sheet in the grid; each through the window's own handlers.
 ''' </summary>
 Public Class ValidationTests
